@@ -101,9 +101,9 @@ Public Class Form1
                             ' is derived only when the subtotal row is written.
                             If Ch10.Checked = True Then
                                 If R5.Checked = True Then
-                                    sm1 = Format(dre.GetDouble(8), "### ### ### ##0.00") + sm1
+                                    sm1 = Format(dre.GetDouble(8), "0.00") + sm1
                                 ElseIf r6.Checked = True Then
-                                    sm1 = Format(dre.GetDouble(8), "### ### ### ##0.00") + sm1
+                                    sm1 = Format(dre.GetDouble(8), "0.00") + sm1
                                 ElseIf r7.Checked = True Then
                                     ' In COUNT mode the count reaches the row only through sm1,
                                     ' which is set only while Ch10 is checked. Otherwise the row
@@ -113,27 +113,27 @@ Public Class Form1
                             End If
                             If Ch8.Checked = True Then
                                 If R5.Checked = True Then
-                                    sm2 = Format(dre.GetDouble(11), "### ### ### ##0.00") + sm2
+                                    sm2 = Format(dre.GetDouble(11), "0.00") + sm2
                                 ElseIf r6.Checked = True Then
-                                    sm2 = Format(dre.GetDouble(11), "### ### ### ##0.00") + sm2
+                                    sm2 = Format(dre.GetDouble(11), "0.00") + sm2
                                 ElseIf r7.Checked = True Then
                                     sm2 = sn2
                                 End If
                             End If
                             If Ch9.Checked = True Then
                                 If R5.Checked = True Then
-                                    sm3 = Format(dre.GetDouble(10), "### ### ### ##0.00") + sm3
+                                    sm3 = Format(dre.GetDouble(10), "0.00") + sm3
                                 ElseIf r6.Checked = True Then
-                                    sm3 = Format(dre.GetDouble(10), "### ### ### ##0.00") + sm3
+                                    sm3 = Format(dre.GetDouble(10), "0.00") + sm3
                                 ElseIf r7.Checked = True Then
                                     sm3 = sn3
                                 End If
                             End If
                             If Ch11.Checked = True Then
                                 If R5.Checked = True Then
-                                    sm4 = Format(dre.GetDouble(5), "### ### ### ##0.00") + sm4
+                                    sm4 = Format(dre.GetDouble(5), "0.00") + sm4
                                 ElseIf r6.Checked = True Then
-                                    sm4 = Format(dre.GetDouble(5), "### ### ### ##0.00") + sm4
+                                    sm4 = Format(dre.GetDouble(5), "0.00") + sm4
                                 ElseIf r7.Checked = True Then
                                     sm4 = sn4
                                 End If
@@ -144,36 +144,36 @@ Public Class Form1
                             ' = 24, not (15 + 30) / 2 = 22.5.
                             If Ch10.Checked = True Then
                                 If R5.Checked = True Then
-                                    totalm1 = Format(dre.GetDouble(8), "### ### ### ##0.00") + totalm1
+                                    totalm1 = Format(dre.GetDouble(8), "0.00") + totalm1
                                 ElseIf r6.Checked = True Then
-                                    totalm1 = Format(dre.GetDouble(8), "### ### ### ##0.00") + totalm1
+                                    totalm1 = Format(dre.GetDouble(8), "0.00") + totalm1
                                 ElseIf r7.Checked = True Then
                                     totalm1 = totaln1
                                 End If
                             End If
                             If Ch8.Checked = True Then
                                 If R5.Checked = True Then
-                                    totalm2 = Format(dre.GetDouble(11), "### ### ### ##0.00") + totalm2
+                                    totalm2 = Format(dre.GetDouble(11), "0.00") + totalm2
                                 ElseIf r6.Checked = True Then
-                                    totalm2 = Format(dre.GetDouble(11), "### ### ### ##0.00") + totalm2
+                                    totalm2 = Format(dre.GetDouble(11), "0.00") + totalm2
                                 ElseIf r7.Checked = True Then
                                     totalm2 = totaln2
                                 End If
                             End If
                             If Ch9.Checked = True Then
                                 If R5.Checked = True Then
-                                    totalm3 = Format(dre.GetDouble(10), "### ### ### ##0.00") + totalm3
+                                    totalm3 = Format(dre.GetDouble(10), "0.00") + totalm3
                                 ElseIf r6.Checked = True Then
-                                    totalm3 = Format(dre.GetDouble(10), "### ### ### ##0.00") + totalm3
+                                    totalm3 = Format(dre.GetDouble(10), "0.00") + totalm3
                                 ElseIf r7.Checked = True Then
                                     totalm3 = totaln3
                                 End If
                             End If
                             If Ch11.Checked = True Then
                                 If R5.Checked = True Then
-                                    totalm4 = Format(dre.GetDouble(5), "### ### ### ##0.00") + totalm4
+                                    totalm4 = Format(dre.GetDouble(5), "0.00") + totalm4
                                 ElseIf r6.Checked = True Then
-                                    totalm4 = Format(dre.GetDouble(5), "### ### ### ##0.00") + totalm4
+                                    totalm4 = Format(dre.GetDouble(5), "0.00") + totalm4
                                 ElseIf r7.Checked = True Then
                                     totalm4 = totaln4
                                 End If

@@ -107,6 +107,15 @@ Public Class Form1Tests
         Assert.AreEqual(Color.LightSlateGray, grid.Rows(3).Cells(5).Style.BackColor)
         Assert.AreEqual(Color.Gray, grid.Rows(10).Cells(5).Style.BackColor)
         Assert.AreEqual(Color.Empty, grid.Rows(4).Cells(5).Style.BackColor)
+
+        ' Amounts of 1000 or more add up under a culture that groups digits with commas.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Assert.AreEqual("Grand Total||||148.50|||9 420.60||7 850.50|1 570.10", Dawnald().Last())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Test>
