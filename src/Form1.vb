@@ -244,6 +244,7 @@ Public Class Form1
             End If
         Catch ex As Exception
             ' On any failure the rows added so far stay in the grid.
+            connect.Close()
             MsgBox("erreur d'acces au base de donnée" & vbNewLine & ex.Message)
         End Try
     End Sub
@@ -278,6 +279,9 @@ Public Class Form1
         Catch ex As Exception
             Dim test As String = String.Empty
             test = ex.ToString()
+            connect.Close()
+            MsgBox("erreur d'acces au base de donnée" & vbNewLine & ex.Message)
+            Exit Sub
         End Try
         liste()
 

@@ -24,7 +24,9 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        ' As the Access engine does, a connection that is already open is not opened again.
         Public Sub Open()
+            If Data IsNot Nothing Then Throw New InvalidOperationException("The connection is already open.")
             Data = New DataSet()
             Data.ReadXml(source)
         End Sub

@@ -179,21 +179,41 @@ Public Class Form1Tests
         Assert.That(boxes.All(Function(box) box.Enabled))
     End Sub
 
-    <Test>
-    Public Sub AnEmptyFieldEndsTheRunWithTheMessageAndKeepsTheRowsSoFar()
+    ' Clicks "Dawnald" with one field of the third record emptied in the database, which is put back
+    ' afterwards.
+    Private Function DawnaldWithEmpty(ByVal column As String) As List(Of String)
         Dim file As String = Path.Combine(Application.StartupPath, "subtotal.mdb")
         Dim original As Byte() = IO.File.ReadAllBytes(file)
         Dim data As New DataSet()
         data.ReadXml(file)
-        data.Tables("table1").Rows(2)("TVA") = DBNull.Value
+        data.Tables("table1").Rows(2)(column) = DBNull.Value
         data.WriteXml(file, XmlWriteMode.WriteSchema)
-
         Try
-            Assert.AreEqual({"02/03/2026|Ali|A100|Ciment|10|L|M1|1200|SAC|1000|200"}, Dawnald())
+            Return Dawnald()
         Finally
             IO.File.WriteAllBytes(file, original)
         End Try
+    End Function
+
+    ' After a failed run the connection is closed, so the next run reads the whole table again.
+    Private Sub AssertTheNextRunWorks()
+        message = Nothing
+        Assert.AreEqual(11, Dawnald().Count, "the run after the error")
+        Assert.IsNull(message)
+    End Sub
+
+    <Test>
+    Public Sub AnEmptyFieldEndsTheRunWithTheMessageAndKeepsTheRowsSoFar()
+        Assert.AreEqual({"02/03/2026|Ali|A100|Ciment|10|L|M1|1200|SAC|1000|200"}, DawnaldWithEmpty("TVA"))
         Assert.That(message, Does.StartWith("erreur d'acces au base de donnée" & vbNewLine))
         Assert.That(message.Length, Iz.GreaterThan(("erreur d'acces au base de donnée" & vbNewLine).Length), "the reason follows")
+        AssertTheNextRunWorks()
+    End Sub
+
+    <Test>
+    Public Sub AnEmptyGroupingValueEndsTheRunWithTheMessageBeforeAnyRow()
+        Assert.IsEmpty(DawnaldWithEmpty("vendeur"))
+        Assert.That(message, Does.StartWith("erreur d'acces au base de donnée" & vbNewLine))
+        AssertTheNextRunWorks()
     End Sub
 End Class
