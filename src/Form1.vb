@@ -105,9 +105,8 @@ Public Class Form1
                                 ElseIf r6.Checked = True Then
                                     sm1 = Format(dre.GetDouble(8), "0.00") + sm1
                                 ElseIf r7.Checked = True Then
-                                    ' In COUNT mode the count reaches the row only through sm1,
-                                    ' which is set only while Ch10 is checked. Otherwise the row
-                                    ' shows 0.
+                                    ' In COUNT mode the row shows sn1, the record count, whichever
+                                    ' columns are checked.
                                     sm1 = sn1
                                 End If
                             End If
@@ -187,7 +186,7 @@ Public Class Form1
                             dgv.Rows.Add("Subtotal", list1.Item(i), "", "", Format((sm4 / sn4), "### ### ### ##0.00"), "", "", _
                                           Format((sm1 / sn1), "### ### ### ##0.00"), "", Format((sm3 / sn3), "### ### ### ##0.00"), Format((sm2 / sn2), "### ### ### ##0.00"))
                         ElseIf r7.Checked = True Then
-                            dgv.Rows.Add("Subtotal", list1.Item(i), "", "", "", "", "", Format(sm1, "### ### ### ##0"), "Records")
+                            dgv.Rows.Add("Subtotal", list1.Item(i), "", "", "", "", "", Format(sn1, "### ### ### ##0"), "Records")
                         Else
                             dgv.Rows.Add("Subtotal", list1.Item(i), "", "", Format(sm4, "### ### ### ##0.00"), "", "", Format(sm1, "### ### ### ##0.00"), "", Format(sm3, "### ### ### ##0.00"), Format(sm2, "### ### ### ##0.00"))
                         End If
@@ -202,7 +201,7 @@ Public Class Form1
                         dgv.Rows.Add("Grand Total", "", "", "", Format((totalm4 / totaln4), "### ### ### ##0.00"), "", "", _
                                      Format((totalm1 / totaln1), "### ### ### ##0.00"), "", Format((totalm3 / totaln3), "### ### ### ##0.00"), Format((totalm2 / totaln2), "### ### ### ##0.00"))
                     ElseIf r7.Checked = True Then
-                        dgv.Rows.Add("Grand Total", "", "", "", "", "", "", Format(totalm1, "### ### ### ##0"), "Records")
+                        dgv.Rows.Add("Grand Total", "", "", "", "", "", "", Format(totaln1, "### ### ### ##0"), "Records")
                     Else
                         dgv.Rows.Add("Grand Total", "", "", "", Format(totalm4, "### ### ### ##0.00"), "", "", Format(totalm1, "### ### ### ##0.00"), "", Format(totalm3, "### ### ### ##0.00"), Format(totalm2, "### ### ### ##0.00"))
                     End If
