@@ -276,8 +276,6 @@ Public Class Form1
             dgv.Sort(dgv.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
             connect.Close()
         Catch ex As Exception
-            Dim test As String = String.Empty
-            test = ex.ToString()
             connect.Close()
             MsgBox("erreur d'acces au base de donnée" & vbNewLine & ex.Message)
             Exit Sub
