@@ -269,8 +269,8 @@ Public Class Form1
             ' group. The groups follow the reader's order, because the query has no ORDER BY.
             While data1.Read()
                 val1 = UCase(data1.Item(0))
-                If Not list1.Contains(UCase(val1)) And data1.Item(0) <> Nothing Then
-                    list1.Add(UCase(data1.Item(0)))
+                If Not list1.Contains(val1) And data1.Item(0) <> Nothing Then
+                    list1.Add(val1)
                 End If
             End While
             dgv.Sort(dgv.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
