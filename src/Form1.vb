@@ -15,7 +15,7 @@ Public Class Form1
     Dim connect As OleDbConnection = New OleDbConnection("Provider=Microsoft.ace.OLEDB.12.0;" & _
                                    "Data Source=" + System.Windows.Forms.Application.StartupPath + "\subtotal.mdb;")
     Public list1 As New List(Of String)
-    Public textb As String
+    Public groupColumn As String
     ''' <summary>
     ''' Fills the grid from table1. With st checked it adds one subtotal row per value in list1 and
     ''' a grand total row at the end; with st unchecked it lists every record with no totals. It
@@ -41,15 +41,15 @@ Public Class Form1
                 Dim totaln2 As Integer = 0
                 Dim totaln3 As Integer = 0
                 Dim totaln4 As Integer = 0
-                ' textb is placed straight into the SQL text, so it must hold a column name. The
+                ' groupColumn is placed straight into the SQL text, so it must hold a column name. The
                 ' radio button handlers only ever set fixed names.
                 If st.Checked = True Then
                     For i As Integer = 0 To list1.Count - 1
 
-                        If textb = "datee" Then
+                        If groupColumn = "datee" Then
                             cmd.CommandText = "select * from table1 where datee like ? order by datee"
                         Else
-                            cmd.CommandText = "select * from table1 where " + textb + " = ? order by " + textb + " "
+                            cmd.CommandText = "select * from table1 where " + groupColumn + " = ? order by " + groupColumn + " "
                         End If
                         ' cmd is reused on every pass. OleDb binds ? placeholders by position, so
                         ' the "@value" name has no effect and old parameters must be removed
@@ -262,7 +262,7 @@ Public Class Form1
                 list1.Clear()
             End If
             connect.Open()
-            result = "select " & textb & " from table1 "
+            result = "select " & groupColumn & " from table1 "
             condition1 = New OleDbCommand(result, connect)
             data1 = condition1.ExecuteReader()
             ' Values are stored in upper case, so entries that differ only in case fall into one
@@ -297,7 +297,7 @@ Public Class Form1
 
     Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.CheckedChanged
         If RadioButton6.Checked Then
-            textb = "datee"
+            groupColumn = "datee"
         End If
     End Sub
 
@@ -307,31 +307,31 @@ Public Class Form1
     ''' </summary>
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If RadioButton2.Checked Then
-            textb = "vendeur"
+            groupColumn = "vendeur"
         End If
     End Sub
 
     Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
         If RadioButton3.Checked Then
-            textb = "DESCRIPTION_ARTICLE"
+            groupColumn = "DESCRIPTION_ARTICLE"
         End If
     End Sub
 
     Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
         If RadioButton4.Checked Then
-            textb = "MAG"
+            groupColumn = "MAG"
         End If
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
         If RadioButton1.Checked Then
-            textb = "zisE"
+            groupColumn = "zisE"
         End If
     End Sub
 
     Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton5.CheckedChanged
         If RadioButton5.Checked Then
-            textb = "PACK_TYPE"
+            groupColumn = "PACK_TYPE"
         End If
     End Sub
 
