@@ -253,18 +253,18 @@ Public Class Form1
     ''' subtotal rows.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim condition1 As OleDbCommand
+        Dim groupCommand As OleDbCommand
         Dim data1 As OleDbDataReader
-        Dim result As String
+        Dim groupQuery As String
         Dim val1 As String
         Try
             If list1.Count > 0 Then
                 list1.Clear()
             End If
             connect.Open()
-            result = "select " & groupColumn & " from table1 "
-            condition1 = New OleDbCommand(result, connect)
-            data1 = condition1.ExecuteReader()
+            groupQuery = "select " & groupColumn & " from table1 "
+            groupCommand = New OleDbCommand(groupQuery, connect)
+            data1 = groupCommand.ExecuteReader()
             ' Values are stored in upper case, so entries that differ only in case fall into one
             ' group. The groups follow the reader's order, because the query has no ORDER BY.
             While data1.Read()
